@@ -32,83 +32,83 @@ Public Class Favorities
             ' boxes empty, and the user can still type values in.
             If Form1.TabControl.SelectedTab.Text = "AllTheWeb" Then 'If activated web browser is AllTheWeb 
                 TextBoxTitle.Text = Form1.WebBrowserAllTheWeb.DocumentTitle 'Get the web page's title
-                TextBoxURL.Text = Form1.WebBrowserAllTheWeb.Document.Url.AbsoluteUri 'Get the web page's URL
+                TextBoxURL.Text = Form1.WebBrowserAllTheWeb.Document?.Url?.AbsoluteUri 'Get the web page's URL
             End If
             If Form1.TabControl.SelectedTab.Text = "Altavista" Then 'If activated web browser is Altavista 
                 TextBoxTitle.Text = Form1.WebBrowserAltavista.DocumentTitle 'Get the web page's title
-                TextBoxURL.Text = Form1.WebBrowserAltavista.Document.Url.AbsoluteUri 'Get the web page's URL
+                TextBoxURL.Text = Form1.WebBrowserAltavista.Document?.Url?.AbsoluteUri 'Get the web page's URL
             End If
             If Form1.TabControl.SelectedTab.Text = "AOL" Then 'If activated web browser is AOL 
                 TextBoxTitle.Text = Form1.WebBrowserAOL.DocumentTitle 'Get the web page's title
-                TextBoxURL.Text = Form1.WebBrowserAOL.Document.Url.AbsoluteUri 'Get the web page's URL
+                TextBoxURL.Text = Form1.WebBrowserAOL.Document?.Url?.AbsoluteUri 'Get the web page's URL
             End If
             If Form1.TabControl.SelectedTab.Text = "Google" Then 'If activated web browser is Google
                 TextBoxTitle.Text = Form1.WebBrowserGoogle.DocumentTitle 'Get the web page's title
-                TextBoxURL.Text = Form1.WebBrowserGoogle.Document.Url.AbsoluteUri 'Get the web page's URL
+                TextBoxURL.Text = Form1.WebBrowserGoogle.Document?.Url?.AbsoluteUri 'Get the web page's URL
             End If
             If Form1.TabControl.SelectedTab.Text = "Lycos" Then 'If activated web browser is Lycos 
                 TextBoxTitle.Text = Form1.WebBrowserLycos.DocumentTitle 'Get the web page's title
-                TextBoxURL.Text = Form1.WebBrowserLycos.Document.Url.AbsoluteUri 'Get the web page's URL
+                TextBoxURL.Text = Form1.WebBrowserLycos.Document?.Url?.AbsoluteUri 'Get the web page's URL
             End If
             If Form1.TabControl.SelectedTab.Text = "MSN" Then 'If activated web browser is MSN 
                 TextBoxTitle.Text = Form1.WebBrowserMSN.DocumentTitle 'Get the web page's title
-                TextBoxURL.Text = Form1.WebBrowserMSN.Document.Url.AbsoluteUri 'Get the web page's URL
+                TextBoxURL.Text = Form1.WebBrowserMSN.Document?.Url?.AbsoluteUri 'Get the web page's URL
             End If
             If Form1.TabControl.SelectedTab.Text = "Ask Jeeves for Kids" Then 'If activated web browser is AskJeevesKids 
                 TextBoxTitle.Text = Form1.WebBrowserAskJeevesKids.DocumentTitle 'Get the web page's title
-                TextBoxURL.Text = Form1.WebBrowserAskJeevesKids.Document.Url.AbsoluteUri 'Get the web page's URL
+                TextBoxURL.Text = Form1.WebBrowserAskJeevesKids.Document?.Url?.AbsoluteUri 'Get the web page's URL
             End If
             If Form1.TabControl.SelectedTab.Text = "Berit's Best Sites" Then 'If activated web browser is Berit's
                 TextBoxTitle.Text = Form1.WebBrowserBerits.DocumentTitle 'Get the web page's title
-                TextBoxURL.Text = Form1.WebBrowserBerits.Document.Url.AbsoluteUri 'Get the web page's URL
+                TextBoxURL.Text = Form1.WebBrowserBerits.Document?.Url?.AbsoluteUri 'Get the web page's URL
             End If
             If Form1.TabControl.SelectedTab.Text = "Yahooligans" Then 'If activated web browser is Yahooligans
                 TextBoxTitle.Text = Form1.WebBrowserYahooligans.DocumentTitle 'Get the web page's title
-                TextBoxURL.Text = Form1.WebBrowserYahooligans.Document.Url.AbsoluteUri 'Get the web page's URL
+                TextBoxURL.Text = Form1.WebBrowserYahooligans.Document?.Url?.AbsoluteUri 'Get the web page's URL
             End If
             If Form1.TabControl.SelectedTab.Text = "KidsClick" Then 'If activated web browser is KidsClick
                 TextBoxTitle.Text = Form1.WebBrowserKidsClick.DocumentTitle 'Get the web page's title
-                TextBoxURL.Text = Form1.WebBrowserKidsClick.Document.Url.AbsoluteUri 'Get the web page's URL
+                TextBoxURL.Text = Form1.WebBrowserKidsClick.Document?.Url?.AbsoluteUri 'Get the web page's URL
             End If
             If Form1.TabControl.SelectedTab.Text = "Dibdabdo" Then 'If activated web browser is Dibdabdo
                 TextBoxTitle.Text = Form1.WebBrowserDibdabdo.DocumentTitle 'Get the web page's title
-                TextBoxURL.Text = Form1.WebBrowserDibdabdo.Document.Url.AbsoluteUri 'Get the web page's URL
+                TextBoxURL.Text = Form1.WebBrowserDibdabdo.Document?.Url?.AbsoluteUri 'Get the web page's URL
             End If
             If Form1.TabControl.SelectedTab.Text = "Scirus" Then 'If activated web browser is Scirus
                 TextBoxTitle.Text = Form1.WebBrowserScirus.DocumentTitle 'Get the web page's title
-                TextBoxURL.Text = Form1.WebBrowserScirus.Document.Url.AbsoluteUri 'Get the web page's URL
+                TextBoxURL.Text = Form1.WebBrowserScirus.Document?.Url?.AbsoluteUri 'Get the web page's URL
             End If
             If Form1.TabControl.SelectedTab.Text = "BIOME" Then 'If activated web browser is BIOME
                 TextBoxTitle.Text = Form1.WebBrowserBiome.DocumentTitle 'Get the web page's title
-                TextBoxURL.Text = Form1.WebBrowserBiome.Document.Url.AbsoluteUri 'Get the web page's URL
+                TextBoxURL.Text = Form1.WebBrowserBiome.Document?.Url?.AbsoluteUri 'Get the web page's URL
             End If
             If Form1.TabControl.SelectedTab.Text = "EEVL" Then 'If activated web browser is EEVL
                 TextBoxTitle.Text = Form1.WebBrowserEevl.DocumentTitle 'Get the web page's title
-                TextBoxURL.Text = Form1.WebBrowserEevl.Document.Url.AbsoluteUri 'Get the web page's URL
+                TextBoxURL.Text = Form1.WebBrowserEevl.Document?.Url?.AbsoluteUri 'Get the web page's URL
             End If
             If Form1.TabControl.SelectedTab.Text = "Humbul" Then 'If activated web browser is Humbul
                 TextBoxTitle.Text = Form1.WebBrowserHumbul.DocumentTitle 'Get the web page's title
-                TextBoxURL.Text = Form1.WebBrowserHumbul.Document.Url.AbsoluteUri 'Get the web page's URL
+                TextBoxURL.Text = Form1.WebBrowserHumbul.Document?.Url?.AbsoluteUri 'Get the web page's URL
             End If
             If Form1.TabControl.SelectedTab.Text = "PSIgate" Then 'If activated web browser is PSIgate
                 TextBoxTitle.Text = Form1.WebBrowserPsigate.DocumentTitle 'Get the web page's title
-                TextBoxURL.Text = Form1.WebBrowserPsigate.Document.Url.AbsoluteUri 'Get the web page's URL
+                TextBoxURL.Text = Form1.WebBrowserPsigate.Document?.Url?.AbsoluteUri 'Get the web page's URL
             End If
             If Form1.TabControl.SelectedTab.Text = "SOSIG" Then 'If activated web browser is SOSIG
                 TextBoxTitle.Text = Form1.WebBrowserSosig.DocumentTitle 'Get the web page's title
-                TextBoxURL.Text = Form1.WebBrowserSosig.Document.Url.AbsoluteUri 'Get the web page's URL
+                TextBoxURL.Text = Form1.WebBrowserSosig.Document?.Url?.AbsoluteUri 'Get the web page's URL
             End If
             If Form1.TabControl.SelectedTab.Text = "Chefs" Then 'If activated web browser is Chefs
                 TextBoxTitle.Text = Form1.WebBrowserChefs.DocumentTitle 'Get the web page's title
-                TextBoxURL.Text = Form1.WebBrowserChefs.Document.Url.AbsoluteUri 'Get the web page's URL
+                TextBoxURL.Text = Form1.WebBrowserChefs.Document?.Url?.AbsoluteUri 'Get the web page's URL
             End If
             If Form1.TabControl.SelectedTab.Text = "Epicurious" Then 'If activated web browser is Epicurious
                 TextBoxTitle.Text = Form1.WebBrowserEpicurious.DocumentTitle 'Get the web page's title
-                TextBoxURL.Text = Form1.WebBrowserEpicurious.Document.Url.AbsoluteUri 'Get the web page's URL
+                TextBoxURL.Text = Form1.WebBrowserEpicurious.Document?.Url?.AbsoluteUri 'Get the web page's URL
             End If
             If Form1.TabControl.SelectedTab.Text = "Food Network" Then 'If activated web browser is FoodNetwork
                 TextBoxTitle.Text = Form1.WebBrowserFoodNetwork.DocumentTitle 'Get the web page's title
-                TextBoxURL.Text = Form1.WebBrowserFoodNetwork.Document.Url.AbsoluteUri 'Get the web page's URL
+                TextBoxURL.Text = Form1.WebBrowserFoodNetwork.Document?.Url?.AbsoluteUri 'Get the web page's URL
             End If
         End If
     End Sub

@@ -98,6 +98,18 @@ Public Class FavoritiesTests
     End Sub
 
     <Fact>
+    Public Sub TabStillLoadingOpensEmptyBoxes()
+        Dim OpenWhileLoading As WebBrowserNavigatingEventHandler = Sub() Main.AddToFavoritesToolStripMenuItem.PerformClick()
+        AddHandler Main.WebBrowserGoogle.Navigating, OpenWhileLoading
+        Main.TabControl.SelectedTab = Main.WebBrowserGoogle.Parent
+        Main.WebBrowserGoogle.Navigate("http://www.google.com/")
+        RemoveHandler Main.WebBrowserGoogle.Navigating, OpenWhileLoading
+        Assert.True(Dialog.Visible)
+        Assert.Equal("", Dialog.TextBoxTitle.Text)
+        Assert.Equal("", Dialog.TextBoxURL.Text)
+    End Sub
+
+    <Fact>
     Public Sub AddWritesTheShortcutClosesAndConfirms()
         Dim Saved As String = Shortcut("News A_B")
         Main.AddToFavoritesToolStripMenuItem.PerformClick()
