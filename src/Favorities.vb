@@ -130,7 +130,7 @@ Public Class Favorities
             Me.Close() 'Close the Favorites form
             MessageBox.Show("Favorite has been added successfully.", "multiSearch", MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1) 'Display Ok message
         Catch ex As Exception 'If exception occur
-            MsgBox(ex.Message.ToString) 'Display error message
+            MsgBox(ex.Message) 'Display error message
         End Try
     End Sub
 
